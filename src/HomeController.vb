@@ -24,8 +24,8 @@ Public Class HomeController
     <GridAction()> _
     Function GetChilds(ByVal id As Integer) As ActionResult
         Dim childList As New List(Of Child)
-        childList.Add(New Child With {.ChildId = 1, .Name = "AA"})
-        childList.Add(New Child With {.ChildId = 2, .Name = "BB"})
+        childList.Add(New Child With {.ChildId = 1, .ParentId = id, .Name = "AA"})
+        childList.Add(New Child With {.ChildId = 2, .ParentId = id, .Name = "BB"})
         Dim ChildGrid As New GridModel(childList)
         Return View(ChildGrid)
     End Function

@@ -1,0 +1,1 @@
+<%@ Application Inherits="TelrikGrid.MvcApplication" Language="VB" %>

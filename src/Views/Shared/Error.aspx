@@ -1,0 +1,2 @@
+<%@ Page Language="VB" Inherits="System.Web.Mvc.ViewPage" %>
+<h1>Sorry, an error occurred while processing your request.</h1>
