@@ -17,8 +17,7 @@ Public Class HomeController
         Dim parentList As New List(Of Parent)
         parentList.Add(New Parent With {.ParentId = 1, .Name = "AA"})
         parentList.Add(New Parent With {.ParentId = 2, .Name = "BB"})
-        Dim ParentGrid As New GridModel(parentList)
-        Return View(ParentGrid)
+        Return View(New GridModel(parentList))
     End Function
 
     <GridAction()> _
@@ -26,8 +25,7 @@ Public Class HomeController
         Dim childList As New List(Of Child)
         childList.Add(New Child With {.ChildId = 1, .ParentId = id, .Name = "AA"})
         childList.Add(New Child With {.ChildId = 2, .ParentId = id, .Name = "BB"})
-        Dim ChildGrid As New GridModel(childList)
-        Return View(ChildGrid)
+        Return View(New GridModel(childList))
     End Function
 
     Function About() As ActionResult
